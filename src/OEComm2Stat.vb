@@ -322,20 +322,21 @@ Public Class OEComm2Stat
         DataGridView1.ReadOnly = True
         DataGridView1.SelectionMode = DataGridViewSelectionMode.CellSelect
         With DataGridView1
-            ' These names must match the query aliases. If an alias is renamed here but not there,
-            ' the lookup returns Nothing and setting its width fails.
+            ' These names must match the query aliases, in lower case as PostgreSQL returns them
+            ' (the lookup is case-sensitive under Mono). If an alias is renamed here but not
+            ' there, the lookup returns Nothing and setting its width fails.
             .Columns("brancode").Width = 35
-            .Columns("VochType").Width = 35
-            .Columns("Vochno").Width = 75
-            .Columns("VochDate").Width = 75
-            .Columns("PrtyName").Width = 100
-            .Columns("Spercode").Width = 75
-            .Columns("SperName").Width = 100
-            .Columns("ContractorCode").Width = 75
-            .Columns("ContractorName").Width = 100
-            .Columns("ItemCode").Width = 55
-            .Columns("ItemDesc").Width = 100
-            .Columns("BrandDesc").Width = 50
+            .Columns("vochtype").Width = 35
+            .Columns("vochno").Width = 75
+            .Columns("vochdate").Width = 75
+            .Columns("prtyname").Width = 100
+            .Columns("spercode").Width = 75
+            .Columns("spername").Width = 100
+            .Columns("contractorcode").Width = 75
+            .Columns("contractorname").Width = 100
+            .Columns("itemcode").Width = 55
+            .Columns("itemdesc").Width = 100
+            .Columns("branddesc").Width = 50
             .Columns("qty").Width = 45
             .Columns("rate").Width = 45
             .Columns("amount").Width = 65
