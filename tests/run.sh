@@ -7,4 +7,4 @@ bash stubs/start-db.sh
 dotnet build tests/MODOECOMM2STAT.Tests.vbproj -nologo -v q
 export MONO_IOMAP=all
 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-  tests/bin/Debug/net48/MODOECOMM2STAT.Tests.dll
+  tests/bin/Debug/net48/MODOECOMM2STAT.Tests.dll -noappdomain
