@@ -57,15 +57,29 @@ Public Module Helpers
         Next
     End Sub
 
+    ' A key that Mono's SendKeys types wrongly (F2 comes as "q", Esc is lost) reaches the control
+    ' as the key-down event it raises.
+    Public Sub Key(ByVal c As Control, ByVal k As Keys)
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
     ' Runs action; each modal window it opens goes to answer, or is closed. Returns the texts
-    ' those windows showed: a message box's message, else the caption.
+    ' those windows showed (a message box's message, else the caption), and "left open" for a
+    ' window that its answer did not close within two seconds.
     Public Function Modals(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub()
                                For Each m As Form In Application.OpenForms
-                                   If Not m.Modal OrElse "seen".Equals(m.Tag) Then Continue For
-                                   m.Tag = "seen"
+                                   If Not m.Modal Then Continue For
+                                   If m.Tag IsNot Nothing Then
+                                       m.Tag += 1
+                                       If m.Tag < 7 Then Continue For
+                                       seen.Add("left open")
+                                       m.Close()
+                                       Exit For
+                                   End If
+                                   m.Tag = 0
                                    Dim text = m.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                                    seen.Add(If(text Is Nothing, m.Text, text.GetValue(m)))
                                    If answer Is Nothing Then m.Close() Else answer(m)
