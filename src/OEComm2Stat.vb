@@ -207,12 +207,12 @@ Public Class OEComm2Stat
             End If
         End If
 
-        ' Only the first character of each checked item is taken, and it goes unquoted into the IN
-        ' list. An item "3 - Main" gives 3, but "12 - North" would give 1.
+        ' The code before " - " of each checked item is taken, and it goes unquoted into the IN
+        ' list. An item "3 - Main" gives 3, and "12 - North" gives 12.
         sbranlist = ""
         For Each zrptrcdr In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then sbranlist = sbranlist + ","
-            sbranlist = sbranlist + Strings.Left(UCase(zrptrcdr.ToString), 1)
+            sbranlist = sbranlist + Split(zrptrcdr.ToString, " - ")(0)
         Next
         If Len(Trim(sbranlist)) <= 0 Then
             MsgBox("Invalid Branch Selection!")
@@ -281,6 +281,9 @@ Public Class OEComm2Stat
 
         If Len(Trim(sbranlist)) > 0 Then
             mQuery = mQuery + "and b.brancode in(" + sbranlist + ") "
+        End If
+        If Len(Trim(vochtypets)) > 0 Then
+            mQuery = mQuery + "and b.vochtype in(" + vochtypets + ") "
         End If
 
         ' A between with the same value at both ends is an exact match. Single quotes are doubled
@@ -470,7 +473,7 @@ Public Class OEComm2Stat
     End Sub
 
     ''' <summary>
-    ''' An item is checked only when the numeric value of its first character equals sBranCode;
+    ''' An item is checked only when the numeric value of its code before " - " equals sBranCode;
     ''' every other item is unchecked.
     ''' </summary>
     Private Sub BranDefault_Click(sender As Object, e As EventArgs) Handles BranDefault.Click
@@ -478,11 +481,19 @@ Public Class OEComm2Stat
         BranchList.ClearSelected()
         For i = 0 To BranchList.Items.Count - 1
             BranchList.SelectedItem = i
-            If Val(Strings.Left(UCase(BranchList.Items(i).ToString), 1)) = sBranCode Then
+            If Val(Split(BranchList.Items(i).ToString, " - ")(0)) = sBranCode Then
                 BranchList.SetItemCheckState(i, CheckState.Checked)
             Else
                 BranchList.SetItemCheckState(i, CheckState.Unchecked)
             End If
+        Next
+    End Sub
+    Private Sub vochtypeAll_Click(sender As Object, e As EventArgs) Handles vochtypeAll.Click, vochtypeNone.Click
+        Dim i As Integer
+
+        vochtypelist.ClearSelected()
+        For i = 0 To vochtypelist.Items.Count - 1
+            vochtypelist.SetItemCheckState(i, If(sender Is vochtypeAll, CheckState.Checked, CheckState.Unchecked))
         Next
     End Sub
     Private Sub DataGridView1_CellContentClick_1(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick

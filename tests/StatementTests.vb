@@ -87,6 +87,36 @@ Public Class StatementTests
     End Sub
 
     <Fact>
+    Public Sub TwoDigitBranchCodesAreTakenWhole()
+        Dim f = Open(Vouchers.Replace("(2,", "(12,"), Sub() sBranCode = 12)
+        Dim branches As CheckedListBox = Ctl(f, "BranchList")
+        Assert.Equal({"12 - North"}, branches.CheckedItems.Cast(Of String))
+        ShowReport(f)
+        Assert.Equal({"12 SRT 1002 I1 -1"}, Lines(f))
+        Press(f, "BranAll")
+        Press(f, "BranDefault")
+        Assert.Equal({"12 - North"}, branches.CheckedItems.Cast(Of String))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub CheckedVoucherTypesNarrowTheLines()
+        Dim f = Open(Vouchers)
+        Dim types As CheckedListBox = Ctl(f, "vochtypelist")
+        Press(f, "vochtypeAll")
+        Assert.Equal(6, types.CheckedItems.Count)
+        Press(f, "vochtypeNone")
+        Assert.Equal(0, types.CheckedItems.Count)
+        Press(f, "BranAll")
+        ShowReport(f)
+        Assert.Equal(3, Lines(f).Length)
+        types.SetItemChecked(5, True)
+        ShowReport(f)
+        Assert.Equal({"2 SRT 1002 I1 -1"}, Lines(f))
+        f.Close()
+    End Sub
+
+    <Fact>
     Public Sub CloseButtonFileExitAndExitCloseTheForm()
         For Each button In {"ExitToolStripMenuItem2", "cmdExt", "ExitToolStripMenuItem"}
             Dim f = Open(Vouchers)
