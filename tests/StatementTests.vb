@@ -76,24 +76,20 @@ Public Class StatementTests
     End Sub
 
     <Fact>
-    Public Sub BranchSelectAllAndSelectDefault()
-        Dim f = Open(Vouchers)
-        Dim branches As CheckedListBox = Ctl(f, "BranchList")
-        Press(f, "BranAll")
-        Assert.Equal(2, branches.CheckedItems.Count)
-        Press(f, "BranDefault")
-        Assert.Equal({"1 - Main"}, branches.CheckedItems.Cast(Of String))
+    Public Sub ShowTakesTwoDigitBranchCodesWhole()
+        Dim f = Open(Vouchers.Replace("(2,", "(12,"), Sub() sBranCode = 12)
+        Assert.Equal({"12 - North"}, CType(Ctl(f, "BranchList"), CheckedListBox).CheckedItems.Cast(Of String))
+        ShowReport(f)
+        Assert.Equal({"12 SRT 1002 I1 -1"}, Lines(f))
         f.Close()
     End Sub
 
     <Fact>
-    Public Sub TwoDigitBranchCodesAreTakenWhole()
+    Public Sub BranchSelectAllAndSelectDefaultWithTwoDigitCodes()
         Dim f = Open(Vouchers.Replace("(2,", "(12,"), Sub() sBranCode = 12)
         Dim branches As CheckedListBox = Ctl(f, "BranchList")
-        Assert.Equal({"12 - North"}, branches.CheckedItems.Cast(Of String))
-        ShowReport(f)
-        Assert.Equal({"12 SRT 1002 I1 -1"}, Lines(f))
         Press(f, "BranAll")
+        Assert.Equal(2, branches.CheckedItems.Count)
         Press(f, "BranDefault")
         Assert.Equal({"12 - North"}, branches.CheckedItems.Cast(Of String))
         f.Close()
