@@ -21,7 +21,7 @@ Public Module Helpers
     ' Empties the database, inserts rows, logs in as the host does and opens the form, its
     ' parameters folder new. before runs after the log-in, before the form loads.
     Public Function Open(ByVal rows As String, Optional ByVal before As Action = Nothing) As OEComm2Stat
-        ExampleHost.Host.LogIn()
+        ExampleHost.Host.LogIn() ' for the connection
         Using cn As New Odbc.OdbcConnection(dsnCompStr), cmd As New Odbc.OdbcCommand("delete from branches; delete from glaccts; delete from icitems; delete from icitembrands; delete from glmast; delete from ictran; " & rows, cn)
             cn.Open()
             cmd.ExecuteNonQuery()
@@ -57,10 +57,15 @@ Public Module Helpers
         Next
     End Sub
 
-    ' A key that Mono's SendKeys types wrongly (F2 comes as "q", Esc is lost) reaches the control
-    ' as the key-down event it raises.
+    ' A key that Mono's SendKeys does not deliver (F2 comes as "q", Esc never reaches a grid)
+    ' goes to the control as the key-down event it raises.
     Public Sub Key(ByVal c As Control, ByVal k As Keys)
         GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {New KeyEventArgs(k)})
+    End Sub
+
+    ' A double-click on a grid cell, as the event the grid raises.
+    Public Sub DoubleClick(ByVal grid As DataGridView, ByVal column As Integer, ByVal row As Integer)
+        GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
     End Sub
 
     ' Runs action; each modal window it opens goes to answer, or is closed. Returns the texts

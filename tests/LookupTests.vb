@@ -21,7 +21,7 @@ Public Class LookupTests
         Assert.Equal("K001", Ctl(f, "commcode2").Text)
         Ctl(f, "itemcdfm").Text = ""
         Ctl(f, "commcode2").Text = ""
-        Lookup(Sub() Press(f, "h_brandcdfm"), PickSecond)
+        Lookup(Sub() Press(f, "h_brandcdfm"), Sub(grid) DoubleClick(grid, 1, 1))
         Assert.Equal("2", Ctl(f, "brandcdfm").Text)
         ShowReport(f)
         Assert.Equal({"1 SLS 1001 I2 2"}, Lines(f))

@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Reflection
 
 Public Class OutputTests
     Private Function Shown() As OEComm2Stat
@@ -58,10 +57,7 @@ Public Class OutputTests
     <Fact>
     Public Sub DoubleClickOpensTheSourceVoucherOfTheLine()
         Dim f = Shown()
-        Dim grid As DataGridView = Ctl(f, "DataGridView1")
-        Dim doubleClick = GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance)
-        Assert.Equal({"Source voucher: branch 2, type SRT, number 1002"},
-                     Modals(Sub() doubleClick.Invoke(grid, {New DataGridViewCellEventArgs(4, 2)})))
+        Assert.Equal({"Source voucher: branch 2, type SRT, number 1002"}, Modals(Sub() DoubleClick(Ctl(f, "DataGridView1"), 4, 2)))
         f.Close()
     End Sub
 End Class
