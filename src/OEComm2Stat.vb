@@ -192,13 +192,13 @@ Public Class OEComm2Stat
 
         ' A limit of 0 means no limit. Otherwise rptlimday counts the days from the from-date to
         ' today, inclusive. With a limit of 90 and a from-date 100 days back, rptlimday is 101.
-        ' The range is then reset to today-90 through today-60, and the user must press Show
-        ' again.
+        ' The range is then reset to today-89, the earliest from-date that passes, through 30 days
+        ' later, and the user must press Show again.
         If Not sReportLimitDays = 0 Then
             rptlimday = 0
             rptlimday = Math.Abs(DateDiff(DateInterval.Day, mdatefm, Now())) + 1
             If rptlimday > sReportLimitDays Then
-                mdatefm = Now.AddDays(sReportLimitDays * -1)
+                mdatefm = Now.AddDays((sReportLimitDays - 1) * -1)
                 mdateto = mdatefm.AddDays(30)
                 MsgBox("Please dont use date beyond { " + Format(mdatefm, sDtFormatMMM) + " } ")
                 datefm.Value = mdatefm

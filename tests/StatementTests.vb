@@ -69,9 +69,12 @@ Public Class StatementTests
         Assert.Equal({"Data not exist for selected criteria"}, ShowReport(f))
         Ctl(f, "datefm").Value = Today.AddDays(-40)
         Dim said = ShowReport(f)
-        Assert.Equal(Today.AddDays(-30), Ctl(f, "datefm").Value.Date)
-        Assert.Equal(Today, Ctl(f, "dateto").Value.Date)
-        Assert.Equal({"Please dont use date beyond { " & Format(Today.AddDays(-30), "dd/MMM/yyyy") & " } "}, said)
+        Assert.Equal(Today.AddDays(-29), Ctl(f, "datefm").Value.Date)
+        Assert.Equal(Today.AddDays(1), Ctl(f, "dateto").Value.Date)
+        Assert.Equal({"Please dont use date beyond { " & Format(Today.AddDays(-29), "dd/MMM/yyyy") & " } "}, said)
+        Ctl(f, "itemcdfm").Text = ""
+        Assert.Empty(ShowReport(f))
+        Assert.Equal({"1 SLS 1001 I1 10", "1 SLS 1001 I2 2"}, Lines(f))
         f.Close()
     End Sub
 
