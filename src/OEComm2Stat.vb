@@ -315,8 +315,13 @@ Public Class OEComm2Stat
         dtb = getdata(dsnCompType, dsnCompStr, mQuery)
         Cursor = Cursors.Default
 
-        ' On an empty result the grid and the total boxes keep the previous run's data.
+        ' On an empty result the grid and the total boxes are cleared, so Print finds no lines.
         If Not dtb.Rows.Count > 0 Then
+            DataGridView1.DataSource = Nothing
+            tqty.Text = ""
+            tamount.Text = ""
+            tcommamnt.Text = ""
+            tcommamnt2.Text = ""
             MsgBox("Data not exist for selected criteria")
             Exit Sub
         End If
