@@ -42,7 +42,7 @@ Public Class OEComm2Stat
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
-    Private Sub GLTranlist_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub OEComm2Stat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim i, ix As Integer
         Dim AssemblyVersion, AssemblyName, AppVerStr As String
         Dim dtb As DataTable
@@ -411,7 +411,7 @@ Public Class OEComm2Stat
         End With
     End Sub
 
-    Private Sub GLTranlist_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+    Private Sub OEComm2Stat_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
         Cursor = Cursors.Default
     End Sub
 
