@@ -29,8 +29,8 @@ Partial Class OEComm2Stat
         Me.tamount = New System.Windows.Forms.TextBox()
         Me.tqty = New System.Windows.Forms.TextBox()
         Me.MenuStrip = New System.Windows.Forms.MenuStrip()
-        Me.GeneralLedgerToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CompanyProfileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExportToExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.ExitToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -154,7 +154,7 @@ Partial Class OEComm2Stat
         'MenuStrip
         '
         Me.MenuStrip.BackColor = System.Drawing.Color.Lavender
-        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GeneralLedgerToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.MenuStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.MenuStrip.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip.Name = "MenuStrip"
         Me.MenuStrip.Padding = New System.Windows.Forms.Padding(9, 3, 0, 3)
@@ -162,18 +162,18 @@ Partial Class OEComm2Stat
         Me.MenuStrip.TabIndex = 309
         Me.MenuStrip.Text = "MenuStrip"
         '
-        'GeneralLedgerToolStripMenuItem
+        'FileToolStripMenuItem
         '
-        Me.GeneralLedgerToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CompanyProfileToolStripMenuItem, Me.ToolStripSeparator8, Me.ExitToolStripMenuItem2})
-        Me.GeneralLedgerToolStripMenuItem.Name = "GeneralLedgerToolStripMenuItem"
-        Me.GeneralLedgerToolStripMenuItem.Size = New System.Drawing.Size(50, 29)
-        Me.GeneralLedgerToolStripMenuItem.Text = "&File"
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ExportToExcelToolStripMenuItem, Me.ToolStripSeparator8, Me.ExitToolStripMenuItem2})
+        Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
+        Me.FileToolStripMenuItem.Size = New System.Drawing.Size(50, 29)
+        Me.FileToolStripMenuItem.Text = "&File"
         '
-        'CompanyProfileToolStripMenuItem
+        'ExportToExcelToolStripMenuItem
         '
-        Me.CompanyProfileToolStripMenuItem.Name = "CompanyProfileToolStripMenuItem"
-        Me.CompanyProfileToolStripMenuItem.Size = New System.Drawing.Size(200, 30)
-        Me.CompanyProfileToolStripMenuItem.Text = "Export to Excel"
+        Me.ExportToExcelToolStripMenuItem.Name = "ExportToExcelToolStripMenuItem"
+        Me.ExportToExcelToolStripMenuItem.Size = New System.Drawing.Size(200, 30)
+        Me.ExportToExcelToolStripMenuItem.Text = "Export to Excel"
         '
         'ToolStripSeparator8
         '
@@ -661,8 +661,8 @@ Partial Class OEComm2Stat
     Friend WithEvents tamount As System.Windows.Forms.TextBox
     Friend WithEvents tqty As System.Windows.Forms.TextBox
     Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents GeneralLedgerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CompanyProfileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExportToExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -445,7 +445,7 @@ Public Class OEComm2Stat
         AccDocLinkDLL.ADLink.ShowSourceDoc(brncode, vchtype, vchno)
 
     End Sub
-    Private Sub CompanyProfileToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompanyProfileToolStripMenuItem.Click
+    Private Sub ExportToExcelToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExportToExcelToolStripMenuItem.Click
         Dim SaveFileDialog1 As SaveFileDialog
 
         If Not DataGridView1.Rows.Count > 0 Then

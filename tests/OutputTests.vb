@@ -29,7 +29,7 @@ Public Class OutputTests
         Dim f = Shown()
         Dim target = Path.Combine(sStartupPath, "out.xls")
         Dim proposed As String = ""
-        Modals(Sub() Press(f, "CompanyProfileToolStripMenuItem"),
+        Modals(Sub() Press(f, "ExportToExcelToolStripMenuItem"),
                Sub(dialog)
                    Dim name = dialog.Controls.OfType(Of ComboBox).First(Function(c) c.Text.EndsWith(".xls"))
                    proposed = name.Text
@@ -50,7 +50,7 @@ Public Class OutputTests
     Public Sub PrintAndExportWithNoLinesSayThereIsNoData()
         Dim f = Open(Vouchers)
         Assert.Equal({"Data not exist for selected criteria"}, Modals(Sub() Press(f, "cmdPrnt")))
-        Assert.Equal({"No Data Exist to Export!"}, Modals(Sub() Press(f, "CompanyProfileToolStripMenuItem")))
+        Assert.Equal({"No Data Exist to Export!"}, Modals(Sub() Press(f, "ExportToExcelToolStripMenuItem")))
         f.Close()
     End Sub
 
