@@ -177,9 +177,9 @@ Public Class OEComm2Stat
         Dim dtb As DataTable
         Dim rptlimstr As String
         Dim rptlimday As Integer
-        Dim zrptrcdr As Object
+        Dim branchItem As Object
         Dim mylist, vochtypets As String
-        Dim zvochtypex As Object
+        Dim vochtypeItem As Object
         mdatefm = datefm.Value
         mdateto = dateto.Value
 
@@ -210,9 +210,9 @@ Public Class OEComm2Stat
         ' The code before " - " of each checked item is taken, and it goes unquoted into the IN
         ' list. An item "3 - Main" gives 3, and "12 - North" gives 12.
         sbranlist = ""
-        For Each zrptrcdr In BranchList.CheckedItems
+        For Each branchItem In BranchList.CheckedItems
             If Len(Trim(sbranlist)) <> 0 Then sbranlist = sbranlist + ","
-            sbranlist = sbranlist + Split(zrptrcdr.ToString, " - ")(0)
+            sbranlist = sbranlist + Split(branchItem.ToString, " - ")(0)
         Next
         If Len(Trim(sbranlist)) <= 0 Then
             MsgBox("Invalid Branch Selection!")
@@ -222,10 +222,10 @@ Public Class OEComm2Stat
         ' Each checked entry gives its first three characters, trimmed and quoted. "DC - Delivery
         ' Challan" gives 'DC'.
         vochtypets = ""
-        For Each zvochtypex In vochtypelist.CheckedItems
+        For Each vochtypeItem In vochtypelist.CheckedItems
             If Len(Trim(vochtypets)) <> 0 Then vochtypets = vochtypets + ","
-            vochtypets = vochtypets + "'" + Trim(Strings.Left(UCase(zvochtypex.ToString), 3)) + "'"
-        Next zvochtypex
+            vochtypets = vochtypets + "'" + Trim(Strings.Left(UCase(vochtypeItem.ToString), 3)) + "'"
+        Next vochtypeItem
 
         misErrors = VariantType.Empty
         If misErrors > 0 Then
