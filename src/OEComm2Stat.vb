@@ -26,7 +26,7 @@ Public Class OEComm2Stat
         Dim KeyPressed As Keys = CType(msg.WParam.ToInt32(), Keys)
         Select Case KeyPressed
             Case Keys.Enter
-                Dim activeCntl = (Me.ActiveControl.GetType.Name.Trim.ToString)
+                Dim activeCntl = Me.ActiveControl.GetType.Name.Trim
                 Select Case activeCntl.ToUpper
                     Case NameOf(TextBox).ToUpper
                         SendKeys.Send("{tab}")
@@ -43,8 +43,8 @@ Public Class OEComm2Stat
     End Function
 
     Private Sub OEComm2Stat_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim i, ix As Integer
-        Dim AssemblyVersion, AssemblyName, AppVerStr As String
+        Dim i As Integer
+        Dim AssemblyName, AppVerStr As String
         Dim dtb As DataTable
         AppVerStr = ""
 
@@ -173,12 +173,10 @@ Public Class OEComm2Stat
 
 
     Private Sub cmdShowReport_Click(sender As Object, e As EventArgs) Handles cmdShowReport.Click
-        Dim i As Integer
         Dim dtb As DataTable
-        Dim rptlimstr As String
         Dim rptlimday As Integer
         Dim branchItem As Object
-        Dim mylist, vochtypets As String
+        Dim vochtypets As String
         Dim vochtypeItem As Object
         mdatefm = datefm.Value
         mdateto = dateto.Value
@@ -195,7 +193,6 @@ Public Class OEComm2Stat
         ' The range is then reset to today-89, the earliest from-date that passes, through 30 days
         ' later, and the user must press Show again.
         If Not sReportLimitDays = 0 Then
-            rptlimday = 0
             rptlimday = Math.Abs(DateDiff(DateInterval.Day, mdatefm, Now())) + 1
             If rptlimday > sReportLimitDays Then
                 mdatefm = Now.AddDays((sReportLimitDays - 1) * -1)
@@ -311,7 +308,6 @@ Public Class OEComm2Stat
         ' order.
         mQuery = mQuery + "order by b.brancode,b.vochdate,b.vochno,a.corrcode,b.itemcode "
 
-        dtb = New DataTable("RptTable")
         dtb = getdata(dsnCompType, dsnCompStr, mQuery)
         Cursor = Cursors.Default
 
@@ -399,7 +395,6 @@ Public Class OEComm2Stat
 
         Cursor = Cursors.Default
 
-        html = ""
         html = ConvertToHtmlFile()
 
         Cursor = Cursors.Default
@@ -527,7 +522,6 @@ Public Class OEComm2Stat
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
 
-        Dim html As String = ""
         Dim strfieldlist1, strfieldlist2 As String
         Dim i, j As Integer
 
@@ -665,9 +659,7 @@ Public Class OEComm2Stat
         sb.Append("</body>")
         sb.Append("</html>")
 
-        html = sb.ToString()
-
-        Return html
+        Return sb.ToString()
 
     End Function
 
