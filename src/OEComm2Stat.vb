@@ -522,7 +522,7 @@ Public Class OEComm2Stat
     ''' </summary>
     Private Function ConvertToHtmlFile() As String
 
-        Dim strfieldlist1, strfieldlist2 As String
+        Dim rightfieldlist As String
         Dim i, j As Integer
 
         Dim sb As New StringBuilder()
@@ -546,12 +546,7 @@ Public Class OEComm2Stat
 
         sb.Append("<br />")
 
-        strfieldlist1 = ""
-        strfieldlist1 = "ROWID,BRANCODE,VOCHTYPE,VOCHNO,VOCHDATE,PRTYNAME,SPERCODE,SPERNAME,CONTRACTORCODE,CONTRACTORNAME,TRANNO,ITEMCODE,ITEMDESC,BRANDDESC,"
-        strfieldlist1 = strfieldlist1 + "QTY,RATE,AMOUNT,DISCPCT,DISCAMNT,STAXPCT,STAXAMNT,COMMAMNT2,NETAMNT,COMMAMNT"
-
-        strfieldlist2 = ""
-        strfieldlist2 = "ROWID,TRANNO,QTY,RATE,AMOUNT,DISCPCT,DISCAMNT,STAXPCT,STAXAMNT,COMMAMNT2,NETAMNT,COMMAMNT"
+        rightfieldlist = "ROWID,TRANNO,QTY,RATE,AMOUNT,DISCPCT,DISCAMNT,STAXPCT,STAXAMNT,COMMAMNT2,NETAMNT,COMMAMNT"
 
         sb.Append("<p class='ex1'>")
         sb.Append("<table width='100%' align='center' border='1px' cellpadding='5' cellspacing='0' ")
@@ -578,7 +573,7 @@ Public Class OEComm2Stat
                 If DataGridView1.Columns(j).Visible = True Then
                     ' This is a substring test on the comma list, not an exact name match. Any
                     ' column whose name appears inside the list text is right-aligned.
-                    If strfieldlist2.Contains(DataGridView1.Columns(j).Name.ToUpper) Then
+                    If rightfieldlist.Contains(DataGridView1.Columns(j).Name.ToUpper) Then
                         sb.Append("<td align='right' valign='top' style='border: solid 1px blue;'>")
 
                         ' Null or blank cells get a non-breaking space so the cell still draws
